@@ -1,0 +1,51 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class Help
+    Inherits System.Windows.Forms.Form
+
+    'フォームがコンポーネントの一覧をクリーンアップするために dispose をオーバーライドします。
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Windows フォーム デザイナーで必要です。
+    Private components As System.ComponentModel.IContainer
+
+    'メモ: 以下のプロシージャは Windows フォーム デザイナーで必要です。
+    'Windows フォーム デザイナーを使用して変更できます。  
+    'コード エディターを使って変更しないでください。
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.TextBox1 = New System.Windows.Forms.TextBox()
+        Me.SuspendLayout()
+        '
+        'TextBox1
+        '
+        Me.TextBox1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TextBox1.Lines = New String() {"New：新しいウィンドウを開きます。", "Ｆｉｌｅ：ファイルを選んで開きます。", "アドレス欄とＧｏ：アドレス欄のアドレスを開きます（Enterキーでも開きます）。アドレス欄の一覧には開いたアドレスが新しい順に並び、選ぶとそのアドレスを開きます。", "Ｆａｖｏｒｉｔ：開いているページをお気に入りに追加します。", "お気に入り一覧：選んだお気に入りを開きます。", "検索欄と検索：検索欄の言葉をGoogleで検索します（Enterキーでも検索します）。", "Edit：お気に入りを編集します。", "Ｓｏｕｒｃｅ：開いたページのソースを表示します。", "Help：このヘルプを表示します。", "Yahoo、Google、msn、Facebook、Twitter、Ameba、Excite翻訳、YouTube：それぞれのサイトを開きます。", "ファイルをウィンドウにドロップすると、そのパスがアドレス欄に入ります。"}
+        Me.TextBox1.Location = New System.Drawing.Point(0, 0)
+        Me.TextBox1.Multiline = True
+        Me.TextBox1.Name = "TextBox1"
+        Me.TextBox1.ReadOnly = True
+        Me.TextBox1.ScrollBars = System.Windows.Forms.ScrollBars.Both
+        Me.TextBox1.Size = New System.Drawing.Size(600, 240)
+        Me.TextBox1.TabIndex = 0
+        '
+        'Help
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(600, 240)
+        Me.Controls.Add(Me.TextBox1)
+        Me.Name = "Help"
+        Me.Text = "Help"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
+
+End Class
