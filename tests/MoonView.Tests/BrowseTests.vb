@@ -12,7 +12,6 @@ Public Class BrowseTests
     <Fact>
     Public Sub GoAndEnterLoadThePageAndItsTitle()
         Dim view As MoonView = Open()
-        WaitLoad(view)
         view.kstb.Text = "moon"
         Go(view, PageFile("a.html", "<html><title>Moon</title>月</html>"))
         AssertLoaded(view, "Moon", "<html><title>Moon</title>月</html>")
@@ -26,7 +25,6 @@ Public Class BrowseTests
     <Fact>
     Public Sub TitleRules()
         Dim view As MoonView = Open()
-        WaitLoad(view)
         Go(view, PageFile("upper.html", "<TITLE>Upper</TITLE>"))
         Assert.Equal("Upper", view.Text)
         Go(view, PageFile("none.html", "<p>none</p>"))
@@ -45,7 +43,6 @@ Public Class BrowseTests
     <Fact>
     Public Sub GoErrors()
         Dim view As MoonView = Open()
-        WaitLoad(view)
         For Each address As String In {"", "http://"}
             view.urlcb.Text = address
             view.gob.PerformClick()
@@ -65,7 +62,6 @@ Public Class BrowseTests
     <Fact>
     Public Sub HistoryIsNewestFirstAndPickingLoads()
         Dim view As MoonView = Open()
-        WaitLoad(view)
         Dim older As String = PageFile("older.html", "<title>Older</title>")
         Dim newer As String = PageFile("newer.html", "<title>Newer</title>")
         Go(view, older)
@@ -79,7 +75,6 @@ Public Class BrowseTests
     <Fact>
     Public Sub FavouritesAreAddedAndOpened()
         Dim view As MoonView = Open()
-        WaitLoad(view)
         Dim titled As String = PageFile("titled.html", "<title>Moon</title>")
         Dim untitled As String = PageFile("untitled.html", "<p>moon</p>")
         Go(view, titled)
@@ -98,7 +93,6 @@ Public Class BrowseTests
     <Fact>
     Public Sub SearchLoadsTheEncodedKeyword()
         Dim view As MoonView = Open()
-        WaitLoad(view)
         view.kstb.Text = "moon phase"
         view.ksb.PerformClick()
         WaitLoad(view)
@@ -114,7 +108,6 @@ Public Class BrowseTests
     <Fact>
     Public Sub FileDialogLoadsTheChosenFile()
         Dim view As MoonView = Open()
-        WaitLoad(view)
         Dim page As String = PageFile("chosen.html", "<title>Chosen</title>")
         OnDialog(Sub(d)
                      view.OpenFileDialog1.FileName = page
@@ -129,7 +122,6 @@ Public Class BrowseTests
     <Fact>
     Public Sub DroppedFileGoesToTheAddressBox()
         Dim view As MoonView = Open()
-        WaitLoad(view)
         Dim data As New DataObject(DataFormats.FileDrop, New String() {"/tmp/moon.html"})
         Raise(view, "OnDragDrop", New DragEventArgs(data, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
         Assert.Equal("/tmp/moon.html", view.urlcb.Text)
@@ -139,7 +131,6 @@ Public Class BrowseTests
     Public Sub NewStartsAnotherWindow()
         File.Copy(GetType(MoonView).Assembly.Location, Path.Combine(Dir, "moonview.exe"))
         Dim view As MoonView = Open()
-        WaitLoad(view)
         File.Delete("moonviewworkdelok.txt")
         Dim before As Integer() = Process.GetProcesses().Select(Function(p) p.Id).ToArray()
         view.ToolStripButton10.PerformClick()
@@ -159,7 +150,6 @@ Public Class BrowseTests
     <Fact>
     Public Sub SiteButtonsLoadTheirSites()
         Dim view As MoonView = Open()
-        WaitLoad(view)
         Dim sites As New Dictionary(Of ToolStripButton, String) From {
             {view.ToolStripButton4, "http://yahoo.co.jp/"}, {view.ToolStripButton3, "http://www.google.co.jp/"},
             {view.ToolStripButton8, "http://jp.msn.com/"}, {view.ToolStripButton2, "https://www.facebook.com/"},
@@ -175,7 +165,6 @@ Public Class BrowseTests
     <Fact>
     Public Sub ResizeFillsTheClientAreaBelowTheToolbar()
         Dim view As MoonView = Open()
-        WaitLoad(view)
         view.Size = New Drawing.Size(640, 480)
         Application.DoEvents()
         Assert.True(view.WebBrowser1.Top >= view.ToolStrip1.Bottom)

@@ -12,11 +12,12 @@ Public MustInherit Class BrowserTest
         Directory.SetCurrentDirectory(Dir)
     End Sub
 
-    ' Shows a new main window; its Load has run, its home page may not have completed yet.
-    Protected Function Open() As MoonView
+    ' Shows a new main window and, unless told not to, waits for its home page.
+    Protected Function Open(Optional ByVal loaded As Boolean = True) As MoonView
         Dim view As New MoonView
         forms.Add(view)
         view.Show()
+        If loaded Then WaitLoad(view)
         Return view
     End Function
 

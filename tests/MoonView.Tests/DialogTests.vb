@@ -7,21 +7,20 @@ Public Class DialogTests
     Public Sub StartReadsFavouritesDeletesStaleSourceAndRequestsHomePage()
         File.WriteAllLines("favorittmb.txt", {"Moon,http://moon.example/", "", "http://", "Sun,http://sun.example/"})
         File.WriteAllText("moonviewworkdelok.txt", "stale")
-        Dim view As MoonView = Open()
+        Dim view As MoonView = Open(False)
         Assert.False(File.Exists("moonviewworkdelok.txt"))
         Assert.Equal({"Moon,http://moon.example/", "Sun,http://sun.example/"}, view.fvcb.Items.Cast(Of String)())
         Assert.Equal({"http://moonpage.example/yozora.html"}, view.urlcb.Items.Cast(Of String)())
         WaitLoad(view)
 
         File.Delete("favorittmb.txt")
-        WaitLoad(Open())
+        Open()
         Assert.Equal("", File.ReadAllText("favorittmb.txt"))
     End Sub
 
     <Fact>
     Public Sub SourceShowsTheSavedPageSource()
         Dim view As MoonView = Open()
-        WaitLoad(view)
         File.WriteAllText("moonviewworkdelok.txt", "<html><title>月</title>月の見える丘</html>")
         Dim shown As String = Nothing
         OnDialog(Sub(d) shown = CType(d, Source).TextBox1.Text)
@@ -37,7 +36,6 @@ Public Class DialogTests
     <Fact>
     Public Sub HelpNamesEveryToolbarButton()
         Dim view As MoonView = Open()
-        WaitLoad(view)
         Dim shown As String = Nothing
         OnDialog(Sub(d) shown = CType(d, Help).TextBox1.Text)
         view.ToolStripButton1.PerformClick()
@@ -50,7 +48,6 @@ Public Class DialogTests
     Public Sub FavoritEditSavesTheFavourites()
         File.WriteAllLines("favorittmb.txt", {"Moon,http://moon.example/", "Sun,http://sun.example/"})
         Dim view As MoonView = Open()
-        WaitLoad(view)
         Dim shown As String = Nothing
         OnDialog(Sub(d)
                      Dim edit As FavoritEdit = CType(d, FavoritEdit)
