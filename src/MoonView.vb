@@ -193,10 +193,10 @@ Public Class MoonView
 
     Private Sub fvcb_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles fvcb.SelectedIndexChanged
         Dim pc() As String
-        ' Each favourite is "title,url"; the address is the text between the first and second
-        ' comma.
+        ' Each favourite is "title,url"; the title may hold commas, so the address is the text
+        ' after the last comma.
         pc = fvcb.SelectedItem.split(",")
-        urlcb.Text = pc(1)
+        urlcb.Text = pc(UBound(pc))
         godisp()
     End Sub
 
@@ -231,9 +231,9 @@ Public Class MoonView
 
         'ターゲットに検索文字列を設定
         iravr = kstb.Text
-        ' The keyword is URL-encoded so spaces and symbols stay inside the q parameter. Empty text
-        ' is still searched.
-        encovr = HttpUtility.UrlEncode(iravr)
+        ' The keyword is URL-encoded in the Shift-JIS that ie=SJIS declares, so spaces and symbols
+        ' stay inside the q parameter. Empty text is still searched.
+        encovr = HttpUtility.UrlEncode(iravr, Encoding.GetEncoding("shift_jis"))
         iravr = "http://www.google.com/search?q=" + encovr + "&hl=jp&ie=SJIS"
         urlcb.Text = iravr
         godisp()
@@ -348,7 +348,7 @@ Public Class MoonView
             Dim encovr
             'ターゲットに検索文字列を設定
             iravr = kstb.Text
-            encovr = HttpUtility.UrlEncode(iravr)
+            encovr = HttpUtility.UrlEncode(iravr, Encoding.GetEncoding("shift_jis"))
             iravr = "http://www.google.com/search?q=" + encovr + "&hl=jp&ie=SJIS"
             urlcb.Text = iravr
             godisp()

@@ -75,19 +75,19 @@ Public Class BrowseTests
     <Fact>
     Public Sub FavouritesAreAddedAndOpened()
         Dim view As MoonView = Open()
-        Dim titled As String = PageFile("titled.html", "<title>Moon</title>")
+        Dim titled As String = PageFile("titled.html", "<title>Moon, full</title>")
         Dim untitled As String = PageFile("untitled.html", "<p>moon</p>")
         Go(view, titled)
         view.fvb.PerformClick()
         Go(view, untitled)
         view.fvb.PerformClick()
-        Assert.Equal({"Moon," & titled, untitled & "," & untitled}, File.ReadAllLines("favorittmb.txt"))
-        Assert.Equal({"Moon," & titled, untitled & "," & untitled}, view.fvcb.Items.Cast(Of String)())
+        Assert.Equal({"Moon, full," & titled, untitled & "," & untitled}, File.ReadAllLines("favorittmb.txt"))
+        Assert.Equal({"Moon, full," & titled, untitled & "," & untitled}, view.fvcb.Items.Cast(Of String)())
 
         view.fvcb.SelectedIndex = 0
         WaitLoad(view)
         Assert.Equal(titled, view.urlcb.Items(0))
-        Assert.Equal("Moon", view.Text)
+        Assert.Equal("Moon, full", view.Text)
     End Sub
 
     <Fact>
@@ -103,6 +103,16 @@ Public Class BrowseTests
         WaitLoad(view)
         Assert.Equal("http://www.google.com/search?q=moon+phase&hl=jp&ie=SJIS", view.urlcb.Items(0))
         Assert.Equal("http://www.google.com/search?q=moon+phase&hl=jp&ie=SJIS", view.urlcb.Items(1))
+
+        ' The keyword is sent in the Shift-JIS that ie=SJIS declares.
+        view.kstb.Text = "月"
+        view.ksb.PerformClick()
+        WaitLoad(view)
+        Assert.Equal("http://www.google.com/search?q=%8c%8e&hl=jp&ie=SJIS", view.urlcb.Items(0))
+        view.kstb.Text = "月"
+        Raise(view.kstb, "OnKeyPress", New KeyPressEventArgs(ChrW(Keys.Return)))
+        WaitLoad(view)
+        Assert.Equal("http://www.google.com/search?q=%8c%8e&hl=jp&ie=SJIS", view.urlcb.Items(0))
     End Sub
 
     <Fact>
