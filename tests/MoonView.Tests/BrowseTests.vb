@@ -93,26 +93,17 @@ Public Class BrowseTests
     <Fact>
     Public Sub SearchLoadsTheEncodedKeyword()
         Dim view As MoonView = Open()
-        view.kstb.Text = "moon phase"
-        view.ksb.PerformClick()
-        WaitLoad(view)
-        Assert.Equal("http://www.google.com/search?q=moon+phase&hl=jp&ie=SJIS", view.urlcb.Items(0))
-
-        view.kstb.Text = "moon phase"
-        Raise(view.kstb, "OnKeyPress", New KeyPressEventArgs(ChrW(Keys.Return)))
-        WaitLoad(view)
-        Assert.Equal("http://www.google.com/search?q=moon+phase&hl=jp&ie=SJIS", view.urlcb.Items(0))
-        Assert.Equal("http://www.google.com/search?q=moon+phase&hl=jp&ie=SJIS", view.urlcb.Items(1))
-
         ' The keyword is sent in the Shift-JIS that ie=SJIS declares.
-        view.kstb.Text = "月"
+        view.kstb.Text = "月 phase"
         view.ksb.PerformClick()
         WaitLoad(view)
-        Assert.Equal("http://www.google.com/search?q=%8c%8e&hl=jp&ie=SJIS", view.urlcb.Items(0))
-        view.kstb.Text = "月"
+        Assert.Equal("http://www.google.com/search?q=%8c%8e+phase&hl=jp&ie=SJIS", view.urlcb.Items(0))
+
+        view.kstb.Text = "月 phase"
         Raise(view.kstb, "OnKeyPress", New KeyPressEventArgs(ChrW(Keys.Return)))
         WaitLoad(view)
-        Assert.Equal("http://www.google.com/search?q=%8c%8e&hl=jp&ie=SJIS", view.urlcb.Items(0))
+        Assert.Equal("http://www.google.com/search?q=%8c%8e+phase&hl=jp&ie=SJIS", view.urlcb.Items(0))
+        Assert.Equal("http://www.google.com/search?q=%8c%8e+phase&hl=jp&ie=SJIS", view.urlcb.Items(1))
     End Sub
 
     <Fact>
