@@ -253,7 +253,7 @@ Public Class MoonView
     ''' <summary>
     ''' FileOk fires only when a file is accepted, so Cancel does not navigate.
     ''' </summary>
-    Private Sub openfiledialog1_fileok(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles OpenFileDialog1.FileOk
+    Private Sub OpenFileDialog1_FileOk(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles OpenFileDialog1.FileOk
         Dim dataPath As String = OpenFileDialog1.FileName
         urlcb.Text = dataPath
         godisp()
@@ -266,7 +266,7 @@ Public Class MoonView
 
     End Sub
 
-    Private Sub urlcb_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles urlcb.KeyPress
+    Private Sub urlcb_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles urlcb.KeyPress
         'Enterキーが押されたか調べる
         If e.KeyChar = ChrW(Keys.Return) Then
             'Enterキーをすねる
