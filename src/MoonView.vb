@@ -10,7 +10,7 @@ Public Class MoonView
     Dim urlhr(10000) As String
 
     Private Sub WebBrowser1_DocumentCompleted(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles WebBrowser1.DocumentCompleted
-        Dim rdd As String = "moonviewworkdelok.txt"
+        Dim wrk As String = "moonviewworkdelok.txt"
         Dim titlepos As Integer
         Dim endtitlepos As Integer
         Dim length As Integer
@@ -32,7 +32,7 @@ Public Class MoonView
                 Dim str As String = Encoding.GetEncoding(WebBrowser1.Document.Encoding).GetString(bytes)
                 ' Relative path, so it lands in the current directory; fileb_Click restores that
                 ' directory after the dialog so this file stays beside the favourites file.
-                Dim sw1 As New System.IO.StreamWriter(rdd)
+                Dim sw1 As New System.IO.StreamWriter(wrk)
                 sw1.Write(str)
                 sw1.Close()
 
@@ -139,17 +139,17 @@ Public Class MoonView
 
     Private Sub MoonView_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         My.Computer.Audio.Stop()
-        Dim rdd As String
+        Dim fvfile As String
         Dim wrk As String
-        Dim groom As String
+        Dim fvline As String
         Dim sw As StreamWriter
         ' Captured once, because the file dialog can change the current directory.
         curdir = System.IO.Directory.GetCurrentDirectory()
-        rdd = curdir & "\" & "favorittmb.txt"
+        fvfile = curdir & "\" & "favorittmb.txt"
         ' Create an empty favourites file so the StreamReader below cannot fail on a first run.
-        If Not File.Exists(rdd) Then
+        If Not File.Exists(fvfile) Then
             'ファイルが存在しないときはファイルを作成する
-            sw = File.CreateText(rdd)
+            sw = File.CreateText(fvfile)
             sw.Close()
         End If
 
@@ -163,16 +163,16 @@ Public Class MoonView
         Array.Clear(urlhr, 0, 10000)
         fvi = 0
         Dim sr As StreamReader
-        sr = New StreamReader(rdd)
+        sr = New StreamReader(fvfile)
         Do
-            groom = sr.ReadLine()
+            fvline = sr.ReadLine()
             ' Loading stops at 10000 entries, indices 0 to 9999.
-            If (groom Is Nothing) Or (fvi > 9999) Then Exit Do
-            If (groom = "") Or (groom = "http://") Then
+            If (fvline Is Nothing) Or (fvi > 9999) Then Exit Do
+            If (fvline = "") Or (fvline = "http://") Then
 
             Else
-                fvhr(fvi) = groom
-                fvcb.Items.Add(groom)
+                fvhr(fvi) = fvline
+                fvcb.Items.Add(fvline)
                 fvi += 1
             End If
         Loop
@@ -204,38 +204,38 @@ Public Class MoonView
         If (urlcb.Text = "") Or (urlcb.Text = "http://") Then
 
         Else
-            Dim rdd As String
+            Dim fvfile As String
             Dim sw As StreamWriter
-            Dim groom As String
+            Dim fvline As String
             ' With no page title, the URL is used as the title.
             If (Me.Text = "The Moon View") Or (Me.Text = "") Then
-                groom = urlcb.Text & "," & urlcb.Text
+                fvline = urlcb.Text & "," & urlcb.Text
             Else
-                groom = Me.Text & "," & urlcb.Text
+                fvline = Me.Text & "," & urlcb.Text
             End If
-            fvcb.Items.Add(groom)
-            fvhr(fvi) = groom
+            fvcb.Items.Add(fvline)
+            fvhr(fvi) = fvline
             fvi += 1
-            rdd = curdir & "\" & "favorittmb.txt"
+            fvfile = curdir & "\" & "favorittmb.txt"
             ' Appended at once, so the favourite survives a restart.
-            sw = File.AppendText(rdd)
-            sw.WriteLine(groom)
+            sw = File.AppendText(fvfile)
+            sw.WriteLine(fvline)
             sw.Close()
 
         End If
     End Sub
 
     Private Sub ksb_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ksb.Click
-        Dim iravr As String
-        Dim encovr
+        Dim search As String
+        Dim encoded As String
 
         'ターゲットに検索文字列を設定
-        iravr = kstb.Text
+        search = kstb.Text
         ' The keyword is URL-encoded in the Shift-JIS that ie=SJIS declares, so spaces and symbols
         ' stay inside the q parameter. Empty text is still searched.
-        encovr = HttpUtility.UrlEncode(iravr, Encoding.GetEncoding("shift_jis"))
-        iravr = "http://www.google.com/search?q=" + encovr + "&hl=jp&ie=SJIS"
-        urlcb.Text = iravr
+        encoded = HttpUtility.UrlEncode(search, Encoding.GetEncoding("shift_jis"))
+        search = "http://www.google.com/search?q=" + encoded + "&hl=jp&ie=SJIS"
+        urlcb.Text = search
         godisp()
     End Sub
 
@@ -344,13 +344,13 @@ Public Class MoonView
         If e.KeyChar = ChrW(Keys.Return) Then
             'Enterキーをすねる
             e.Handled = True
-            Dim iravr As String
-            Dim encovr
+            Dim search As String
+            Dim encoded As String
             'ターゲットに検索文字列を設定
-            iravr = kstb.Text
-            encovr = HttpUtility.UrlEncode(iravr, Encoding.GetEncoding("shift_jis"))
-            iravr = "http://www.google.com/search?q=" + encovr + "&hl=jp&ie=SJIS"
-            urlcb.Text = iravr
+            search = kstb.Text
+            encoded = HttpUtility.UrlEncode(search, Encoding.GetEncoding("shift_jis"))
+            search = "http://www.google.com/search?q=" + encoded + "&hl=jp&ie=SJIS"
+            urlcb.Text = search
             godisp()
         End If
     End Sub
