@@ -254,8 +254,7 @@ Public Class MoonView
     ''' FileOk fires only when a file is accepted, so Cancel does not navigate.
     ''' </summary>
     Private Sub OpenFileDialog1_FileOk(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles OpenFileDialog1.FileOk
-        Dim dataPath As String = OpenFileDialog1.FileName
-        urlcb.Text = dataPath
+        urlcb.Text = OpenFileDialog1.FileName
         godisp()
 
     End Sub
